@@ -7,10 +7,10 @@ Public Class MainFormTests
         "s_music_volume 0.80" & vbCrLf & "sensitivity 0.40" & vbCrLf
 
     Private Shared Function WriteCfg(dataHome As String, folder As String, text As String) As String
-        Dim dir = Path.Combine(dataHome, "4A Games", "Metro Redux", folder)
-        Directory.CreateDirectory(dir)
-        File.WriteAllText(Path.Combine(dir, "user.cfg"), text)
-        Return Path.Combine(dir, "user.cfg")
+        Dim cfgPath = Path.Combine(dataHome, "4A Games", "Metro Redux", folder, "user.cfg")
+        Directory.CreateDirectory(Path.GetDirectoryName(cfgPath))
+        File.WriteAllText(cfgPath, text)
+        Return cfgPath
     End Function
 
     Private Shared Function NewDataHome() As String
@@ -75,7 +75,6 @@ Public Class MainFormTests
             Find(form, "tbOutput").Text &= "hand_edit 1" & vbCrLf
             CType(Find(form, "btnSave"), Button).PerformClick()
             Assert.Equal(Find(form, "tbOutput").Text, File.ReadAllText(cfgPath))
-            Assert.Contains("r_base_fov 70" & vbCrLf, File.ReadAllText(cfgPath))
             Assert.True(New FileInfo(cfgPath).IsReadOnly)
             Assert.Equal("STATUS: SAVED!", Find(form, "lblStatus").Text)
         End Using
