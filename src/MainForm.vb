@@ -129,14 +129,15 @@ Public Class MainForm
     Function OpenFile(ByVal FilePath As String, ByVal fileString As String)
         If CheckFileExists(FilePath) Then
             ' "txt" and "cfg" are read the same way. Any other type leaves cfgFileData unchanged.
+            ' Line breaks are read as CRLF, the break that the settings are split on.
             If fileString = "txt" Then
                 Dim sr As New StreamReader(FilePath)
-                cfgFileData = sr.ReadToEnd()
+                cfgFileData = sr.ReadToEnd().Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
                 sr.Close()
             Else
                 If fileString = "cfg" Then
                     Dim sr As New StreamReader(FilePath)
-                    cfgFileData = sr.ReadToEnd()
+                    cfgFileData = sr.ReadToEnd().Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
                     sr.Close()
                 End If
             End If
@@ -174,10 +175,13 @@ Public Class MainForm
     Function ReturnScope(ByVal filedata As String, ByVal findstring1 As String, ByVal findstring2 As String)
         Dim tempstring As String = ""
         ' Returns the text between the first occurrence of findstring1 and the next findstring2
-        ' after it. With "r_base_fov 50.625" followed by a line break and the key "r_base_fov ",
-        ' the start is the index plus 11 and the result is "50.625". The key must be present and
-        ' followed by a line break.
-        tempstring = filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) - (filedata.IndexOf(findstring1) + findstring1.Length))
+        ' after it, or the end of the text when none follows. With "r_base_fov 50.625" followed by
+        ' a line break and the key "r_base_fov ", the start is the index plus 11 and the result is
+        ' "50.625". A missing key gives an empty string.
+        If filedata.IndexOf(findstring1) < 0 Then Return tempstring
+        Dim lineEnd As Integer = filedata.IndexOf(findstring2, filedata.IndexOf(findstring1))
+        If lineEnd < 0 Then lineEnd = filedata.Length
+        tempstring = filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, lineEnd - (filedata.IndexOf(findstring1) + findstring1.Length))
         Return tempstring
     End Function
 
@@ -187,9 +191,13 @@ Public Class MainForm
         Dim lineb As String = ""
         ' Keeps everything before the key and everything from the line break on, then puts the key
         ' and the new value between them, so only one value changes. Because filedata is
-        ' cfgFileData passed by reference, each call edits the text left by the one before.
+        ' cfgFileData passed by reference, each call edits the text left by the one before. A
+        ' missing key leaves the text unchanged; with no line break after the key, the value is last.
+        If filedata.IndexOf(findstring1) < 0 Then Exit Function
         linea = filedata.Substring(0, filedata.IndexOf(findstring1))
-        lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
+        If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
+            lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
+        End If
         tempstring = ws.FindString + rb
         cfgFileDataNew = linea + tempstring + lineb
         cfgFileData = cfgFileDataNew
@@ -201,8 +209,11 @@ Public Class MainForm
         Dim lineb As String = ""
         ' Same splice as SaveScopeConfig, with the value taken from the text box as typed. Nothing
         ' checks it, so an empty box writes the key with no value.
+        If filedata.IndexOf(findstring1) < 0 Then Exit Function
         linea = filedata.Substring(0, filedata.IndexOf(findstring1))
-        lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
+        If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
+            lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
+        End If
         tempstring = a.FindString + atb.Text
         cfgFileDataNew = linea + tempstring + lineb
         cfgFileData = cfgFileDataNew
@@ -243,6 +254,10 @@ Public Class MainForm
     End Sub
 
     Private Sub btnOutput_Click(sender As Object, e As EventArgs) Handles btnOutput.Click
+        If FilePath = "" Then
+            MsgBox(ConfigFileName & " not found.")
+            Exit Sub
+        End If
         SaveScopeTB(cfgFileData, r_base_fovO, tbr_base_fov, r_base_fovO.FindString, vbNewLine)
         Dim tempstring As String = ""
         ' When neither button is checked, the fullscreen line is left as it was.

@@ -81,7 +81,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub WithNoUserCfgTheFieldsStayEmpty()
+    Public Sub WithNoUserCfgTheFieldsStayEmptyAndOutputSaysSo()
         NewDataHome()
         Using form = Shown()
             For Each name In {"tbr_base_fov", "tbdv", "tbev", "tbmv", "tbmusv"}
@@ -89,6 +89,35 @@ Public Class MainFormTests
             Next
             Assert.False(CType(Find(form, "rbr_fullscreenon"), RadioButton).Checked)
             Assert.False(CType(Find(form, "rbr_fullscreenoff"), RadioButton).Checked)
+            ' Output says the file is missing in a message box, which the timer closes.
+            Dim messages = 0
+            Using closer As New Timer With {.Interval = 200, .Enabled = True}
+                AddHandler closer.Tick, Sub()
+                                            For Each open In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form).ToList()
+                                                messages += 1
+                                                open.Close()
+                                            Next
+                                        End Sub
+                CType(Find(form, "btnOutput"), Button).PerformClick()
+            End Using
+            Assert.Equal(1, messages)
+            Assert.Equal("", Find(form, "tbOutput").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoadAndOutputTakeLfEndingsAMissingKeyAndNoBreakAtTheEnd()
+        WriteCfg(NewDataHome(), "76561190000000000", "r_base_fov 50.625" & vbLf & "r_fullscreen on" & vbLf &
+            "s_effects_volume 0.90" & vbLf & "s_master_volume 0.70" & vbLf & "s_music_volume 0.80")
+        Using form = Shown()
+            Assert.Equal("50.625", Find(form, "tbr_base_fov").Text)
+            Assert.Equal("", Find(form, "tbdv").Text)
+            Assert.Equal("0.80", Find(form, "tbmusv").Text)
+            Find(form, "tbdv").Text = "0.10"
+            Find(form, "tbmusv").Text = "0.40"
+            CType(Find(form, "btnOutput"), Button).PerformClick()
+            Assert.Equal("r_base_fov 50.625" & vbCrLf & "r_fullscreen on" & vbCrLf & "s_effects_volume 0.90" & vbCrLf &
+                "s_master_volume 0.70" & vbCrLf & "s_music_volume 0.40", Find(form, "tbOutput").Text)
         End Using
     End Sub
 End Class
