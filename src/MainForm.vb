@@ -179,9 +179,9 @@ Public Class MainForm
         ' a line break and the key "r_base_fov ", the start is the index plus 11 and the result is
         ' "50.625". A missing key gives an empty string.
         If filedata.IndexOf(findstring1) < 0 Then Return tempstring
-        Dim lineEnd As Integer = filedata.IndexOf(findstring2, filedata.IndexOf(findstring1))
-        If lineEnd < 0 Then lineEnd = filedata.Length
-        tempstring = filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, lineEnd - (filedata.IndexOf(findstring1) + findstring1.Length))
+        Dim lineend As Integer = filedata.IndexOf(findstring2, filedata.IndexOf(findstring1))
+        If lineend < 0 Then lineend = filedata.Length
+        tempstring = filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, lineend - (filedata.IndexOf(findstring1) + findstring1.Length))
         Return tempstring
     End Function
 
@@ -192,7 +192,7 @@ Public Class MainForm
         ' Keeps everything before the key and everything from the line break on, then puts the key
         ' and the new value between them, so only one value changes. Because filedata is
         ' cfgFileData passed by reference, each call edits the text left by the one before. A
-        ' missing key leaves the text unchanged; with no line break after the key, the value is last.
+        ' missing key leaves the text unchanged; with no line break after the key, the new value ends it.
         If filedata.IndexOf(findstring1) < 0 Then Exit Function
         linea = filedata.Substring(0, filedata.IndexOf(findstring1))
         If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
