@@ -203,7 +203,7 @@ Public Class MainForm
         cfgFileData = cfgFileDataNew
     End Function
 
-    Function SaveScopeTB(ByRef filedata As String, ByVal a As MetroSetting, ByVal atb As TextBox, ByVal findstring1 As String, ByVal findstring2 As String)
+    Function SaveScopeTB(ByRef filedata As String, ByVal ws As MetroSetting, ByVal atb As TextBox, ByVal findstring1 As String, ByVal findstring2 As String)
         Dim tempstring As String = ""
         Dim linea As String = ""
         Dim lineb As String = ""
@@ -214,7 +214,7 @@ Public Class MainForm
         If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
             lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
         End If
-        tempstring = a.FindString + atb.Text
+        tempstring = ws.FindString + atb.Text
         cfgFileDataNew = linea + tempstring + lineb
         cfgFileData = cfgFileDataNew
     End Function
