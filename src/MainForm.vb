@@ -37,7 +37,6 @@ Public Class MainForm
     Private parentPath As String = ""
     Private FilePath As String = ""
     Private cfgFileData As String = ""
-    Private cfgFileDataNew As String = ""
     Private r_base_fovO As New MetroSetting("r_base_fov ", "50.625", "", "", "", New List(Of String), New Dictionary(Of String, String))
     Private r_fullscreenO As New MetroSetting("r_fullscreen ", "on", "", "off", "", New List(Of String), New Dictionary(Of String, String))
     Private s_dialogs_volumeO As New MetroSetting("s_dialogs_volume ", "1.00", "", "", "", New List(Of String), New Dictionary(Of String, String))
@@ -147,12 +146,9 @@ Public Class MainForm
     End Function
 
     Function CheckFileExists(ByVal FilePath As String)
-        Dim FileVar As String = ""
         Dim FileExists As Boolean = False
         ' Dir returns an empty string when nothing matches the path.
-        FileVar = Dir(FilePath)
-
-        If FileVar = "" Then
+        If Dir(FilePath) = "" Then
             FileExists = False
         Else
             FileExists = True
@@ -173,20 +169,17 @@ Public Class MainForm
     End Function
 
     Function ReturnScope(ByVal filedata As String, ByVal findstring1 As String, ByVal findstring2 As String)
-        Dim tempstring As String = ""
         ' Returns the text between the first occurrence of findstring1 and the next findstring2
         ' after it, or the end of the text when none follows. With "r_base_fov 50.625" followed by
         ' a line break and the key "r_base_fov ", the start is the index plus 11 and the result is
         ' "50.625". A missing key gives an empty string.
-        If filedata.IndexOf(findstring1) < 0 Then Return tempstring
+        If filedata.IndexOf(findstring1) < 0 Then Return ""
         Dim lineend As Integer = filedata.IndexOf(findstring2, filedata.IndexOf(findstring1))
         If lineend < 0 Then lineend = filedata.Length
-        tempstring = filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, lineend - (filedata.IndexOf(findstring1) + findstring1.Length))
-        Return tempstring
+        Return filedata.Substring(filedata.IndexOf(findstring1) + findstring1.Length, lineend - (filedata.IndexOf(findstring1) + findstring1.Length))
     End Function
 
     Function SaveScopeConfig(ByRef filedata As String, ByVal ws As MetroSetting, ByVal rb As String, ByVal findstring1 As String, ByVal findstring2 As String)
-        Dim tempstring As String = ""
         Dim linea As String = ""
         Dim lineb As String = ""
         ' Keeps everything before the key and everything from the line break on, then puts the key
@@ -198,13 +191,10 @@ Public Class MainForm
         If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
             lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
         End If
-        tempstring = ws.FindString + rb
-        cfgFileDataNew = linea + tempstring + lineb
-        cfgFileData = cfgFileDataNew
+        cfgFileData = linea + ws.FindString + rb + lineb
     End Function
 
     Function SaveScopeTB(ByRef filedata As String, ByVal ws As MetroSetting, ByVal atb As TextBox, ByVal findstring1 As String, ByVal findstring2 As String)
-        Dim tempstring As String = ""
         Dim linea As String = ""
         Dim lineb As String = ""
         ' Same splice as SaveScopeConfig, with the value taken from the text box as typed. Nothing
@@ -214,9 +204,7 @@ Public Class MainForm
         If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
             lineb = filedata.Substring(filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)))
         End If
-        tempstring = ws.FindString + atb.Text
-        cfgFileDataNew = linea + tempstring + lineb
-        cfgFileData = cfgFileDataNew
+        cfgFileData = linea + ws.FindString + atb.Text + lineb
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
@@ -259,15 +247,12 @@ Public Class MainForm
             Exit Sub
         End If
         SaveScopeTB(cfgFileData, r_base_fovO, tbr_base_fov, r_base_fovO.FindString, vbNewLine)
-        Dim tempstring As String = ""
         ' When neither button is checked, the fullscreen line is left as it was.
         If rbr_fullscreenon.Checked Then
-            tempstring = r_fullscreenO.DefaultStore
-            SaveScopeConfig(cfgFileData, r_fullscreenO, tempstring, r_fullscreenO.FindString, vbNewLine)
+            SaveScopeConfig(cfgFileData, r_fullscreenO, r_fullscreenO.DefaultStore, r_fullscreenO.FindString, vbNewLine)
         Else
             If rbr_fullscreenoff.Checked Then
-                tempstring = r_fullscreenO.LowStore
-                SaveScopeConfig(cfgFileData, r_fullscreenO, tempstring, r_fullscreenO.FindString, vbNewLine)
+                SaveScopeConfig(cfgFileData, r_fullscreenO, r_fullscreenO.LowStore, r_fullscreenO.FindString, vbNewLine)
             End If
         End If
         SaveScopeTB(cfgFileData, s_dialogs_volumeO, tbdv, s_dialogs_volumeO.FindString, vbNewLine)
