@@ -185,7 +185,8 @@ Public Class MainForm
         ' Keeps everything before the key and everything from the line break on, then puts the key
         ' and the new value between them, so only one value changes. Because filedata is
         ' cfgFileData passed by reference, each call edits the text left by the one before. A
-        ' missing key leaves the text unchanged; with no line break after the key, the new value ends it.
+        ' missing key leaves the text unchanged; with no line break after the key, the new value
+        ' ends it.
         If filedata.IndexOf(findstring1) < 0 Then Exit Function
         linea = filedata.Substring(0, filedata.IndexOf(findstring1))
         If filedata.IndexOf(findstring2, filedata.IndexOf(findstring1)) >= 0 Then
